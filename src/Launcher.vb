@@ -89,10 +89,10 @@ Public Class Launcher
             Panel9.BackgroundImageLayout = ImageLayout.Tile
             ' If background.png is not beside the executable, the one in the parent folder is
             ' used.
-            If net3checkFile(Application.StartupPath & "\background.png") = True Then
-                Panel9.BackgroundImage = Image.FromFile(Application.StartupPath & "\background.png")
+            If net3checkFile(IO.Path.Combine(Application.StartupPath, "background.png")) = True Then
+                Panel9.BackgroundImage = Image.FromFile(IO.Path.Combine(Application.StartupPath, "background.png"))
             Else
-                Panel9.BackgroundImage = Image.FromFile(Application.StartupPath & "\..\background.png")
+                Panel9.BackgroundImage = Image.FromFile(IO.Path.Combine(Application.StartupPath, "..", "background.png"))
             End If
 
             Label11.Text = net3getTranslation("PROGRAM", "6")
