@@ -1,6 +1,8 @@
 Imports System.Reflection
 Imports Microsoft.Win32
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Helpers of the tests. Started as "mono Tests.exe" with CHILD=Class.Method, this program runs
 ''' that shared method in a process of its own, whose command line has no arguments (as the
@@ -17,8 +19,8 @@ Public Module Child
     End Sub
 
     ''' <summary>Runs CHILD=method in a new process and returns its exit code and output.</summary>
-    Public Function RunChild(ByVal method As String) As Tuple(Of Integer, String)
-        Dim info As New ProcessStartInfo("mono", """" & Assembly.GetExecutingAssembly().Location & """")
+    Public Function RunChild(ByVal method As String, ByVal ParamArray args() As String) As Tuple(Of Integer, String)
+        Dim info As New ProcessStartInfo("mono", """" & Assembly.GetExecutingAssembly().Location & """ " & String.Join(" ", args.Select(Function(a) """" & a & """")))
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
         info.EnvironmentVariables("CHILD") = method
@@ -43,6 +45,37 @@ Public Module Child
         form.startScanning.Enabled = False
         Application.DoEvents()
         Return form
+    End Function
+
+    ''' <summary>Calls a private member of the form, as its own code does.</summary>
+    Public Function CallPrivate(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, args)
+    End Function
+
+    ''' <summary>Answers the next dialog that opens over the form, as a user would.</summary>
+    Public Sub WhenDialogOpens(ByVal answer As Action(Of Form))
+        Dim t As New Timer()
+        t.Interval = 300
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                   If Not TypeOf f Is deleter.Launcher AndAlso f.Visible Then
+                                       t.Stop()
+                                       answer(f)
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>All controls of type T beneath root.</summary>
+    Public Function Controls(Of T As Control)(ByVal root As Control) As List(Of T)
+        Dim found As New List(Of T)
+        For Each c As Control In root.Controls
+            If TypeOf c Is T Then found.Add(c)
+            found.AddRange(Controls(Of T)(c))
+        Next
+        Return found
     End Function
 
     ''' <summary>A new scratch folder.</summary>
