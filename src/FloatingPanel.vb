@@ -81,9 +81,12 @@ Public Class FloatingPanel
     Private Declare Function ReleaseCapture Lib "user32" () As Integer
     Private Sub Panel1_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Panel1.MouseDown
         ' Releasing the mouse capture and then sending a caption click lets Windows drag this
-        ' borderless form as if by its title bar.
-        ReleaseCapture()
-        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HTCAPTION, 0)
+        ' borderless form as if by its title bar. Only the left button drags; the right one is
+        ' left to MouseClick.
+        If e.Button = Windows.Forms.MouseButtons.Left Then
+            ReleaseCapture()
+            SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HTCAPTION, 0)
+        End If
     End Sub
 
 End Class

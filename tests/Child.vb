@@ -11,6 +11,7 @@ Imports Microsoft.Win32
 Public Module Child
 
     Public Const SettingsKey As String = "Software\Secure File Delete 1"
+    Public ReadOnly ListedFile As String = Path.Combine(Path.GetTempPath(), "deleter-tests-listed.txt")
 
     Public Sub Main()
         Dim name As String = Environment.GetEnvironmentVariable("CHILD")
@@ -20,15 +21,34 @@ Public Module Child
 
     ''' <summary>Runs CHILD=method in a new process and returns its exit code and output.</summary>
     Public Function RunChild(ByVal method As String, ByVal ParamArray args() As String) As Tuple(Of Integer, String)
+        Flush(Registry.CurrentUser.OpenSubKey("Software"))
         Dim info As New ProcessStartInfo("mono", """" & Assembly.GetExecutingAssembly().Location & """ " & String.Join(" ", args.Select(Function(a) """" & a & """")))
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
         info.EnvironmentVariables("CHILD") = method
+        info.EnvironmentVariables("LISTED") = ListedFile
         Dim p As Process = Process.Start(info)
         Dim output As String = p.StandardOutput.ReadToEnd()
         p.WaitForExit()
         Return Tuple.Create(p.ExitCode, output)
     End Function
+
+    ''' <summary>A registry value as a new process reads it; this one keeps what it read before.</summary>
+    Public Function Stored(ByVal key As String, ByVal name As String) As String
+        Return RunChild("Child.StoredChild", key, name).Item2.TrimEnd()
+    End Function
+
+    Public Sub StoredChild()
+        Console.WriteLine(Registry.GetValue(Environment.GetCommandLineArgs()(1), Environment.GetCommandLineArgs()(2), "missing"))
+    End Sub
+
+    ''' <summary>Mono keeps registry writes in memory for a while; a child must see them now.</summary>
+    Private Sub Flush(ByVal key As RegistryKey)
+        key.Flush()
+        For Each name As String In key.GetSubKeyNames()
+            Flush(key.OpenSubKey(name))
+        Next
+    End Sub
 
     ''' <summary>Removes the program's settings, as on a first start.</summary>
     Public Sub Fresh()
@@ -58,7 +78,7 @@ Public Module Child
         t.Interval = 300
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                   If Not TypeOf f Is deleter.Launcher AndAlso f.Visible Then
+                                   If Not TypeOf f Is deleter.Launcher AndAlso Not TypeOf f Is deleter.FloatingPanel AndAlso f.Visible Then
                                        t.Stop()
                                        answer(f)
                                        Exit For
@@ -66,6 +86,11 @@ Public Module Child
                                Next
                            End Sub
         t.Start()
+    End Sub
+
+    ''' <summary>Presses the dialog's button with that text.</summary>
+    Public Sub Press(ByVal dialog As Form, ByVal text As String)
+        Controls(Of Button)(dialog).First(Function(c) c.Text.Replace("&", "") = text).PerformClick()
     End Sub
 
     ''' <summary>All controls of type T beneath root.</summary>
@@ -76,6 +101,16 @@ Public Module Child
             found.AddRange(Controls(Of T)(c))
         Next
         Return found
+    End Function
+
+    ''' <summary>In a child: the form once its command line is scanned and the review panel shows.</summary>
+    Public Function Reviewed(ByVal form As deleter.Launcher) As deleter.Launcher
+        Dim until As Date = Now.AddSeconds(20)
+        Do While Not form.Panel3.Visible And Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return form
     End Function
 
     ''' <summary>A new scratch folder.</summary>

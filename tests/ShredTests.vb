@@ -89,16 +89,6 @@ Public Class ShredTests
         Assert.True(form.Panel1.Visible)
     End Sub
 
-    ''' <summary>In a child: Launcher started with the child's arguments, once they are scanned.</summary>
-    Private Shared Function Reviewed(ByVal form As Launcher) As Launcher
-        Dim until As Date = Now.AddSeconds(20)
-        Do While Not form.Panel3.Visible And Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-        Return form
-    End Function
-
     Private Shared Function OptionsFromCommandLine() As Launcher
         Dim form As New Launcher()
         form.Show()
