@@ -113,6 +113,21 @@ Public Module Child
         Return form
     End Function
 
+    ''' <summary>Launcher on its start panel, as a plain start without the welcome shows it.</summary>
+    Public Function OpenStartPanel() As deleter.Launcher
+        Dim form As deleter.Launcher = OpenLauncher()
+        deleter.net3protocol.net3panelHide(form.Panel2, form)
+        deleter.net3protocol.net3panelShow(form.Panel1, form)
+        Return form
+    End Function
+
+    Public Function MakeFile(ByVal folder As String, ByVal name As String, ByVal size As Integer) As String
+        Dim filePath As String = Path.Combine(folder, name)
+        Directory.CreateDirectory(Path.GetDirectoryName(filePath))
+        File.WriteAllBytes(filePath, New Byte(size - 1) {})
+        Return filePath
+    End Function
+
     ''' <summary>A new scratch folder.</summary>
     Public Function Scratch() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))

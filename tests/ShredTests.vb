@@ -2,21 +2,6 @@ Imports deleter
 
 Public Class ShredTests
 
-    ''' <summary>Launcher on its start panel, as a plain start without the welcome shows it.</summary>
-    Private Function OpenStartPanel() As Launcher
-        Dim form As Launcher = OpenLauncher()
-        net3protocol.net3panelHide(form.Panel2, form)
-        net3protocol.net3panelShow(form.Panel1, form)
-        Return form
-    End Function
-
-    Private Function MakeFile(ByVal folder As String, ByVal name As String, ByVal size As Integer) As String
-        Dim filePath As String = Path.Combine(folder, name)
-        Directory.CreateDirectory(Path.GetDirectoryName(filePath))
-        File.WriteAllBytes(filePath, New Byte(size - 1) {})
-        Return filePath
-    End Function
-
     Private Function Drop(ByVal form As Launcher, ByVal ParamArray paths() As String) As DragEventArgs
         Dim args As New DragEventArgs(New DataObject(DataFormats.FileDrop, paths), 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
         CallPrivate(form.Panel8, "OnDragEnter", args)
