@@ -72,6 +72,9 @@ Public Module Child
         Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, args)
     End Function
 
+    ''' <summary>Launcher's flag for listed paths that need an administrator.</summary>
+    Public ReadOnly AdminFlag As FieldInfo = GetType(deleter.Launcher).GetField("someFilesMayRequireAdminPrivileges", BindingFlags.Instance Or BindingFlags.NonPublic)
+
     ''' <summary>Answers the next dialog that opens over the form, as a user would.</summary>
     Public Sub WhenDialogOpens(ByVal answer As Action(Of Form))
         Dim t As New Timer()

@@ -115,7 +115,7 @@ Public Class PanelTests
         form.Show()
         Reviewed(form).Button2.PerformClick()
         ' As for a path outside the profile while not an administrator (root always is one).
-        form.GetType().GetField("someFilesMayRequireAdminPrivileges", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(form, True)
+        AdminFlag.SetValue(form, True)
         WhenDialogOpens(Sub(dialog) Press(dialog, "Yes"))
         form.Button5.PerformClick()
         Console.WriteLine("still running")
