@@ -492,7 +492,6 @@ Public Class Launcher
             End If
             If net3checkFolder(fileORfolder) = True Then
                 foldersInList += 1
-                sizeOfItemsInList = sizeOfItemsInList + net3getFolderSize(fileORfolder)
                 ' ListBox3 is the visible review list. Folders are shown with a trailing " *.*".
                 ListBox3.Items.Add(fileORfolder & " *.*")
             End If
@@ -635,9 +634,13 @@ Public Class Launcher
                 ' Each transferred entry is deleted from the registry once it has been read, and
                 ' Count after the loop. A later "panelTransfer" start therefore cannot run the
                 ' same list again.
-                My.Computer.Registry.CurrentUser.OpenSubKey("Software\" & net3protocolSettings.softwareTitle & " " & My.Application.Info.Version.Major & "\PanelTransfer", True).DeleteValue(i.ToString, False)
+                Using transferKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\" & net3protocolSettings.softwareTitle & " " & My.Application.Info.Version.Major & "\PanelTransfer", True)
+                    transferKey.DeleteValue(i.ToString, False)
+                End Using
             Next
-            My.Computer.Registry.CurrentUser.OpenSubKey("Software\" & net3protocolSettings.softwareTitle & " " & My.Application.Info.Version.Major & "\PanelTransfer", True).DeleteValue("Count", False)
+            Using transferKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\" & net3protocolSettings.softwareTitle & " " & My.Application.Info.Version.Major & "\PanelTransfer", True)
+                transferKey.DeleteValue("Count", False)
+            End Using
 
         Else
 
@@ -958,13 +961,13 @@ Public Class Launcher
         Dim r As Int64
         Dim r2 As Int64
         r = 0
-        Dim c As Int32
+        Dim c As Int64
         Dim c2 As Int64
         Try
             ' The number of single-byte writes is fileSize / 100 × percent. For example, a 1000
             ' byte file at 50 gives 500 writes. Percent can be as high as 500, so one position may
             ' be hit many times.
-            For i As Integer = 1 To Int(fileSize / 100 * randomPercent)
+            For i As Int64 = 1 To Int(fileSize / 100 * randomPercent)
                 r = r + 1
                 ' Progress updates only every 51,200 writes. So it only appears when the total
                 ' passes 51,200, and c2 is then at least 512, never zero.
@@ -1065,7 +1068,7 @@ Public Class Launcher
         PermittedChars = "ABCDEFGHIJKLMNOPQRSTUVWXYZ0123456789"
         generateRandomName = ""
         For MyCount As Integer = 1 To howManyChars
-            lichba = random.Next(0, 35)
+            lichba = random.Next(0, 36)
             generateRandomName = generateRandomName + PermittedChars.Substring(lichba, 1)
         Next
     End Function

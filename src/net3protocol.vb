@@ -140,13 +140,6 @@ Module net3protocol
         net3checkFolder = Directory.Exists(folderPath)
     End Function
 
-    Function net3getFolderSize(ByVal folderPath As String) As Int64
-        net3getFolderSize = 0
-        For Each f As FileInfo In New DirectoryInfo(folderPath).GetFiles("*", SearchOption.AllDirectories)
-            net3getFolderSize += f.Length
-        Next
-    End Function
-
     Sub net3killFileIfExists(ByVal filePath As String)
         If net3checkFile(filePath) Then
             IO.File.Delete(filePath)

@@ -166,7 +166,7 @@ Public Class ShredTests
         Dim form As Launcher = OpenStartPanel()
         Drop(form, a, Path.Combine(folder, "sub"))
         Assert.True(form.Panel3.Visible)
-        Assert.Equal("files: 2" & vbCrLf & "folders: 1" & vbCrLf & "total size (bytes): 11", form.Label14.Text)
+        Assert.Equal("files: 2" & vbCrLf & "folders: 1" & vbCrLf & "total size (bytes): 8", form.Label14.Text)
         Assert.Equal({a, nested, Path.Combine(folder, "sub") & " *.*"}, Listed(form.ListBox3))
         form.Button2.PerformClick()
         Assert.True(form.Panel4.Visible)
@@ -258,8 +258,18 @@ Public Class ShredTests
         Assert.All(bytes, Sub(b) Assert.InRange(b, CByte(65), CByte(90)))
     End Sub
 
+    Public Shared Sub StopRandomWritesChild()
+        Dim form As Launcher = OpenLauncher()
+        Dim stopBox As New Timer()
+        stopBox.Interval = 1
+        AddHandler stopBox.Tick, Sub() form.CheckBox13.Checked = True
+        stopBox.Start()
+        CallPrivate(form, "randomWriteToFile", Environment.GetCommandLineArgs()(1))
+        Console.WriteLine("still running")
+    End Sub
+
     <Fact>
-    Public Sub RandomWritesStayBetweenAtSignAndZ()
+    Public Sub RandomWritesStayBetweenAtSignAndZAndReachPastTwoGigabytes()
         Fresh()
         net3protocol.net3saveSet("Settings", "WriteRandomCharactersToRandomPlaces-Level", "500")
         Dim filePath As String = MakeFile(Scratch(), "a.bin", 1000)
@@ -267,6 +277,17 @@ Public Class ShredTests
         Dim written = File.ReadAllBytes(filePath).Where(Function(b) b <> 0)
         Assert.NotEmpty(written)
         Assert.All(written, Sub(b) Assert.InRange(b, CByte(64), CByte(90)))
+
+        net3protocol.net3saveSet("Settings", "WriteRandomCharactersToRandomPlaces-Level", "1")
+        Dim big As String = Path.Combine(Scratch(), "big.bin")
+        Using sparse As New FileStream(big, FileMode.CreateNew)
+            sparse.SetLength(4100L * 1024 * 1024)
+        End Using
+        Try
+            Assert.Equal(Tuple.Create(0, ""), RunChild("ShredTests.StopRandomWritesChild", big))
+        Finally
+            File.Delete(big)
+        End Try
     End Sub
 
     <Fact>
