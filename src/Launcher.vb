@@ -16,7 +16,7 @@ Public Class Launcher
     ''' </summary>
     Private someFilesMayRequireAdminPrivileges As Boolean
 
-    Private Sub ALauncher_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub Launcher_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         ' When this returns True, the form closes without any further setup.
         If net3initialization() = True Then
@@ -136,44 +136,44 @@ Public Class Launcher
             Button4.Text = net3getTranslation("PROGRAM", "35")
             Button5.Text = net3getTranslation("PROGRAM", "36")
 
-            Dim x() As String
-            x = net3get3InfoLink()
+            Dim preferencesLinks() As String
+            preferencesLinks = net3get3InfoLink()
             ' The link data comes in (target, text) pairs at indices 0/1, 2/3 and 4/5. An empty
             ' target hides that link.
-            If Len(x(0)) > 0 Then
-                infoLinkInPreferences.Tag = x(0)
-                infoLinkInPreferences.Text = x(1)
+            If Len(preferencesLinks(0)) > 0 Then
+                infoLinkInPreferences.Tag = preferencesLinks(0)
+                infoLinkInPreferences.Text = preferencesLinks(1)
             Else
                 infoLinkInPreferences.Visible = False
             End If
 
-            Dim z() As String
-            z = net3get3InfoLink()
+            Dim infoLinks() As String
+            infoLinks = net3get3InfoLink()
 
             infoLink1.Visible = False
             infoLink2.Visible = False
             infoLink3.Visible = False
 
-            If Len(z(0)) > 0 Then
-                infoLink1.Tag = z(0)
-                infoLink1.Text = z(1)
+            If Len(infoLinks(0)) > 0 Then
+                infoLink1.Tag = infoLinks(0)
+                infoLink1.Text = infoLinks(1)
                 infoLink1.Visible = True
             End If
-            If Len(z(2)) > 0 Then
-                infoLink2.Tag = z(2)
-                infoLink2.Text = z(3)
+            If Len(infoLinks(2)) > 0 Then
+                infoLink2.Tag = infoLinks(2)
+                infoLink2.Text = infoLinks(3)
                 infoLink2.Visible = True
             End If
-            If Len(z(4)) > 0 Then
-                infoLink3.Tag = z(4)
-                infoLink3.Text = z(5)
+            If Len(infoLinks(4)) > 0 Then
+                infoLink3.Tag = infoLinks(4)
+                infoLink3.Text = infoLinks(5)
                 infoLink3.Visible = True
             End If
 
             Label1.Text = net3getTranslation("NET3", "17")
 
             ' Label1 heads the link list and is hidden when the first link is absent.
-            If Len(z(0)) = 0 Then
+            If Len(infoLinks(0)) = 0 Then
                 Label1.Visible = False
             End If
 
@@ -464,27 +464,27 @@ Public Class Launcher
     ''' Duplicates are matched case-insensitively and are not added again. The admin check still
     ''' runs for a duplicate.
     ''' </summary>
-    Private Sub addElement2ListBox(libo As ListBox, fileORfolder As String)
-        Dim protect As Boolean = False
+    Private Sub addElement2ListBox(listBox As ListBox, fileORfolder As String)
+        Dim alreadyListed As Boolean = False
 
-        For i As Integer = 0 To libo.Items.Count - 1
-            If LCase(libo.Items(i)) = LCase(fileORfolder) Then
-                protect = True
+        For i As Integer = 0 To listBox.Items.Count - 1
+            If LCase(listBox.Items(i)) = LCase(fileORfolder) Then
+                alreadyListed = True
             End If
         Next
 
-        Dim c As String
-        c = LCase(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile))
+        Dim userProfile As String
+        userProfile = LCase(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile))
         ' A path that does not start with the user profile path needs elevation when not running
         ' as administrator.
-        If LCase(fileORfolder).IndexOf(c) <> 0 Then
+        If LCase(fileORfolder).IndexOf(userProfile) <> 0 Then
             If net3isRunningAsAdministrator() = False Then
                 someFilesMayRequireAdminPrivileges = True
             End If
         End If
 
-        If protect = False Then
-            libo.Items.Add(fileORfolder)
+        If alreadyListed = False Then
+            listBox.Items.Add(fileORfolder)
             If net3checkFile(fileORfolder) = True Then
                 filesInList += 1
                 sizeOfItemsInList = sizeOfItemsInList + My.Computer.FileSystem.GetFileInfo(fileORfolder).Length
@@ -608,28 +608,28 @@ Public Class Launcher
     Private Sub startScanning_Tick(sender As System.Object, e As System.EventArgs) Handles startScanning.Tick
         startScanning.Enabled = False
 
-        Dim argsx() As String = System.Environment.GetCommandLineArgs()
-        ' argsx(1) always exists here, because the timer is only enabled when the command line has
+        Dim args() As String = System.Environment.GetCommandLineArgs()
+        ' args(1) always exists here, because the timer is only enabled when the command line has
         ' more than one argument.
-        If argsx(1) = "panelTransfer" Then
+        If args(1) = "panelTransfer" Then
 
-            Dim t As String = net3getSet("PanelTransfer", "Count")
-            If IsNumeric(t) = False Then
+            Dim count As String = net3getSet("PanelTransfer", "Count")
+            If IsNumeric(count) = False Then
                 End
             End If
             ' A missing, non-numeric or zero Count ends the elevated copy immediately, with
             ' nothing listed.
-            If Int(t) < 1 Then
+            If Int(count) < 1 Then
                 End
             End If
 
-            For i As Integer = 1 To t
-                Dim u As String = net3getSet("PanelTransfer", i.ToString)
-                If net3checkFile(u) = True Then
-                    addElement2ListBox(ListBox1, u)
+            For i As Integer = 1 To count
+                Dim entry As String = net3getSet("PanelTransfer", i.ToString)
+                If net3checkFile(entry) = True Then
+                    addElement2ListBox(ListBox1, entry)
                 End If
-                If net3checkFolder(u) = True Then
-                    scanFolderForFiles(u)
+                If net3checkFolder(entry) = True Then
+                    scanFolderForFiles(entry)
                 End If
                 ' Each transferred entry is deleted from the registry once it has been read, and
                 ' Count after the loop. A later "panelTransfer" start therefore cannot run the
@@ -644,12 +644,12 @@ Public Class Launcher
 
         Else
 
-            For x As Integer = 1 To argsx.Count - 1
-                If net3checkFile(argsx(x)) = True Then
-                    addElement2ListBox(ListBox1, argsx(x))
+            For x As Integer = 1 To args.Count - 1
+                If net3checkFile(args(x)) = True Then
+                    addElement2ListBox(ListBox1, args(x))
                 End If
-                If net3checkFolder(argsx(x)) = True Then
-                    scanFolderForFiles(argsx(x))
+                If net3checkFolder(args(x)) = True Then
+                    scanFolderForFiles(args(x))
                 End If
             Next
 
@@ -717,9 +717,9 @@ Public Class Launcher
         ' 1..N, with files before folders. It then starts an elevated copy with the single
         ' argument "panelTransfer" and ends this process at once, so nothing is deleted here.
         If someFilesMayRequireAdminPrivileges = True Then
-            Dim rcr As MsgBoxResult
-            rcr = MsgBox(net3getTranslation("PROGRAM", "39"), MsgBoxStyle.Information + MsgBoxStyle.YesNo, net3protocolSettings.softwareTitle)
-            If rcr = MsgBoxResult.Yes Then
+            Dim answer As MsgBoxResult
+            answer = MsgBox(net3getTranslation("PROGRAM", "39"), MsgBoxStyle.Information + MsgBoxStyle.YesNo, net3protocolSettings.softwareTitle)
+            If answer = MsgBoxResult.Yes Then
                 net3saveSet("PanelTransfer", "Count", Int(ListBox1.Items.Count + ListBox2.Items.Count).ToString)
                 Dim panelTransferCounter As Integer
                 panelTransferCounter = 0
@@ -764,9 +764,9 @@ Public Class Launcher
                 End Try
                 ' An exclusive open tests access before anything is changed. A file that cannot be
                 ' opened is skipped untouched.
-                Dim u = IsFileBusy(i)
-                If Len(u) > 0 Then
-                    errorsList.Text = errorsList.Text & i & " = " & u & vbNewLine & vbNewLine
+                Dim busyMessage = IsFileBusy(i)
+                If Len(busyMessage) > 0 Then
+                    errorsList.Text = errorsList.Text & i & " = " & busyMessage & vbNewLine & vbNewLine
                     Continue For
                 End If
 
@@ -789,23 +789,23 @@ Public Class Launcher
                 End If
                 If net3getSet("Settings", "RenameToRandomNameBeforeDelete") = "" Then
                     Try
-                        Dim f As String
-                        Dim d As String
+                        Dim newName As String
+                        Dim folder As String
                         ' The random name has the same length as the old one. For example,
                         ' "report.docx" becomes 11 random characters.
-                        f = generateRandomName(Len(Path.GetFileName(i)))
-                        d = Path.GetDirectoryName(i)
+                        newName = generateRandomName(Len(Path.GetFileName(i)))
+                        folder = Path.GetDirectoryName(i)
 
                         ' GetDirectoryName only ends with a backslash at a drive root, so the
                         ' separator is added only when it is missing.
-                        If d.Substring(d.Length - 1) <> "\" Then
-                            d = d & "\"
+                        If folder.Substring(folder.Length - 1) <> "\" Then
+                            folder = folder & "\"
                         End If
 
-                        Rename(i, d & f)
+                        Rename(i, folder & newName)
                         ' i now holds the new path, so the date change and Kill below act on the
                         ' renamed file.
-                        i = d & f
+                        i = folder & newName
                     Catch ex As Exception
                         errorsList.Text = errorsList.Text & i & " = " & ex.Message & vbNewLine & vbNewLine
                         Continue For
@@ -854,25 +854,25 @@ Public Class Launcher
                 End Try
                 If net3getSet("Settings", "RenameToRandomNameBeforeDelete") = "" Then
                     Try
-                        Dim tmp As String
-                        tmp = Path.GetDirectoryName(i)
-                        Dim tmpX As Integer
+                        Dim parent As String
+                        parent = Path.GetDirectoryName(i)
+                        Dim nameLength As Integer
                         ' This is the length of the folder's last name segment. For example,
                         ' "C:\data\old" with parent "C:\data" gives 11 − 7 − 1 = 3. Results below
                         ' 1 fall back to 30.
-                        tmpX = Len(i) - Len(tmp) - 1
-                        If tmpX < 1 Then
-                            tmpX = 30
+                        nameLength = Len(i) - Len(parent) - 1
+                        If nameLength < 1 Then
+                            nameLength = 30
                         End If
-                        Dim f As String
-                        f = generateRandomName(tmpX)
+                        Dim newName As String
+                        newName = generateRandomName(nameLength)
 
-                        If tmp.Substring(tmp.Length - 1) <> "\" Then
-                            tmp = tmp & "\"
+                        If parent.Substring(parent.Length - 1) <> "\" Then
+                            parent = parent & "\"
                         End If
 
-                        Rename(i, tmp & f)
-                        i = tmp & f
+                        Rename(i, parent & newName)
+                        i = parent & newName
                     Catch ex As Exception
                         errorsList.Text = errorsList.Text & i & " = " & ex.Message & vbNewLine & vbNewLine
                         Continue For
@@ -958,25 +958,25 @@ Public Class Launcher
         Dim fs As New IO.FileStream(filePath, IO.FileMode.Open)
         Dim fileSize As Int64
         fileSize = My.Computer.FileSystem.GetFileInfo(filePath).Length
-        Dim r As Int64
-        Dim r2 As Int64
-        r = 0
-        Dim c As Int64
-        Dim c2 As Int64
+        Dim writesSinceProgress As Int64
+        Dim randomByte As Int64
+        writesSinceProgress = 0
+        Dim position As Int64
+        Dim writesPerPercent As Int64
         Try
             ' The number of single-byte writes is fileSize / 100 × percent. For example, a 1000
             ' byte file at 50 gives 500 writes. Percent can be as high as 500, so one position may
             ' be hit many times.
             For i As Int64 = 1 To Int(fileSize / 100 * randomPercent)
-                r = r + 1
+                writesSinceProgress = writesSinceProgress + 1
                 ' Progress updates only every 51,200 writes. So it only appears when the total
-                ' passes 51,200, and c2 is then at least 512, never zero.
-                If r > 51200 Then
-                    ' c2 is the number of writes per percent. For example, a 10,000,000 byte file
-                    ' at 50 gives 5,000,000 writes, c2 = 50,000, and i = 100,000 shows 2%.
-                    c2 = Int(fileSize / 100 * randomPercent) / 100
-                    Label15.Text = net3getTranslation("PROGRAM", "41") & " " & Int(i / c2) & "%"
-                    r = 0
+                ' passes 51,200, and writesPerPercent is then at least 512, never zero.
+                If writesSinceProgress > 51200 Then
+                    ' For example, a 10,000,000 byte file at 50 gives 5,000,000 writes,
+                    ' writesPerPercent = 50,000, and i = 100,000 shows 2%.
+                    writesPerPercent = Int(fileSize / 100 * randomPercent) / 100
+                    Label15.Text = net3getTranslation("PROGRAM", "41") & " " & Int(i / writesPerPercent) & "%"
+                    writesSinceProgress = 0
                     Application.DoEvents()
                 End If
                 If CheckBox13.Checked = True Then
@@ -985,14 +985,14 @@ Public Class Launcher
 
                 ' The position ranges from 0 to fileSize. Positions are drawn independently, so
                 ' some may repeat.
-                c = Math.Ceiling(Rnd() * fileSize)
-                fs.Seek(c, IO.SeekOrigin.Begin)
+                position = Math.Ceiling(Rnd() * fileSize)
+                fs.Seek(position, IO.SeekOrigin.Begin)
 
                 ' Ceiling of Rnd() × 26 gives 0 to 26, so the byte written is between 64 and 90,
                 ' the ASCII range from '@' to 'Z'.
-                r2 = CInt(Math.Ceiling(Rnd() * 26)) + 1 + 63
+                randomByte = CInt(Math.Ceiling(Rnd() * 26)) + 1 + 63
 
-                fs.WriteByte(r2)
+                fs.WriteByte(randomByte)
             Next
 
             Label15.Text = net3getTranslation("PROGRAM", "41") & " 100%"
@@ -1016,60 +1016,60 @@ Public Class Launcher
             uniqueBlocks = "50"
         End If
 
-        Dim haveFor As Integer
+        Dim passes As Integer
         Dim fileSize As Int64
-        Dim x As Integer
-        Dim b() As Byte
-        haveFor = Int(levelOfOverwriting)
-        For mainCounter As Integer = 1 To haveFor
+        Dim blocksSinceNewBlock As Integer
+        Dim block() As Byte
+        passes = Int(levelOfOverwriting)
+        For pass As Integer = 1 To passes
             ' The length is read again on every pass, so each pass grows the file further. For
             ' example, the second pass on the 1536 byte file writes 5 × 512 = 2560 bytes.
             fileSize = My.Computer.FileSystem.GetFileInfo(filePath).Length
             ' Each byte is Ceiling(Rnd() × 25) + 65, which lies between 65 and 90.
-            b = RandomNumbers(90, 65, 512)
-            x = 0
+            block = RandomNumbers(90, 65, 512)
+            blocksSinceNewBlock = 0
 
-            Dim g As System.IO.FileStream
+            Dim stream As System.IO.FileStream
             ' OpenOrCreate does not truncate, so bytes are overwritten from offset 0 onward.
-            g = System.IO.File.Open(filePath, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
-            Dim r As Int64
-            Dim px As Int64
-            ' The pass writes px + 1 whole blocks from offset 0, which always goes past the old
-            ' length. For example, a 1000 byte file gives px = 1 + 1 = 2 and writes 3 × 512 = 1536
-            ' bytes.
-            px = Int(fileSize / b.Length)
-            px = px + 1
-            For r = 0 To px
-                g.Write(b, 0, b.Length)
-                x = x + 1
+            stream = System.IO.File.Open(filePath, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+            Dim blockIndex As Int64
+            Dim lastBlock As Int64
+            ' The pass writes lastBlock + 1 whole blocks from offset 0, which always goes past the
+            ' old length. For example, a 1000 byte file gives lastBlock = 1 + 1 = 2 and writes
+            ' 3 × 512 = 1536 bytes.
+            lastBlock = Int(fileSize / block.Length)
+            lastBlock = lastBlock + 1
+            For blockIndex = 0 To lastBlock
+                stream.Write(block, 0, block.Length)
+                blocksSinceNewBlock = blocksSinceNewBlock + 1
                 ' A fresh 512 byte block is drawn after every uniqueBlocks writes. For example,
                 ' with 50 one block covers 25,600 bytes. Progress is also refreshed only at that
                 ' point.
-                If x = Int(uniqueBlocks) Then
-                    b = RandomNumbers(90, 65, 512)
-                    x = 0
-                    Label15.Text = net3getTranslation("PROGRAM", "42") & " " & mainCounter & "/" & haveFor
+                If blocksSinceNewBlock = Int(uniqueBlocks) Then
+                    block = RandomNumbers(90, 65, 512)
+                    blocksSinceNewBlock = 0
+                    Label15.Text = net3getTranslation("PROGRAM", "42") & " " & pass & "/" & passes
                     Application.DoEvents()
                 End If
                 If CheckBox13.Checked = True Then
                     End
                 End If
             Next
-            g.Close()
+            stream.Close()
         Next
 
     End Sub
 
     Private Function generateRandomName(ByVal howManyChars As Integer) As String
-        Dim lichba As Integer
+        Dim charIndex As Integer
         Dim PermittedChars As String
         Dim random As New Random
 
         PermittedChars = "ABCDEFGHIJKLMNOPQRSTUVWXYZ0123456789"
         generateRandomName = ""
         For MyCount As Integer = 1 To howManyChars
-            lichba = random.Next(0, 36)
-            generateRandomName = generateRandomName + PermittedChars.Substring(lichba, 1)
+            charIndex = random.Next(0, 36)
+            generateRandomName = generateRandomName + PermittedChars.Substring(charIndex, 1)
         Next
     End Function
 
