@@ -422,8 +422,7 @@ Public Class Launcher
     Private Function IsFileBusy(ByVal filePath As String) As String
         Dim fs As FileStream = Nothing
         Try
-            Dim fi As FileInfo = New FileInfo(filePath)
-            fs = fi.Open(FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+            fs = New FileInfo(filePath).Open(FileMode.Open, FileAccess.ReadWrite, FileShare.None)
             fs.Close()
             IsFileBusy = ""
         Catch ex As Exception
@@ -720,7 +719,7 @@ Public Class Launcher
             Dim answer As MsgBoxResult
             answer = MsgBox(net3getTranslation("PROGRAM", "39"), MsgBoxStyle.Information + MsgBoxStyle.YesNo, net3protocolSettings.softwareTitle)
             If answer = MsgBoxResult.Yes Then
-                net3saveSet("PanelTransfer", "Count", Int(ListBox1.Items.Count + ListBox2.Items.Count).ToString)
+                net3saveSet("PanelTransfer", "Count", (ListBox1.Items.Count + ListBox2.Items.Count).ToString)
                 Dim panelTransferCounter As Integer
                 panelTransferCounter = 0
                 For Each x In ListBox1.Items
@@ -990,7 +989,7 @@ Public Class Launcher
 
                 ' Ceiling of Rnd() × 26 gives 0 to 26, so the byte written is between 64 and 90,
                 ' the ASCII range from '@' to 'Z'.
-                randomByte = CInt(Math.Ceiling(Rnd() * 26)) + 1 + 63
+                randomByte = CInt(Math.Ceiling(Rnd() * 26)) + 64
 
                 fs.WriteByte(randomByte)
             Next

@@ -35,7 +35,7 @@ Module net3protocol
     End Function
 
     Sub net3saveSet(ByVal section As String, ByVal key As String, ByVal value As String)
-        Registry.SetValue(net3settingsKey(section), key, CStr(value))
+        Registry.SetValue(net3settingsKey(section), key, value)
     End Sub
 
     Function net3supportedLanguages() As String

@@ -19,7 +19,7 @@ Module net3protocolSettings
             "&fv=" & net3getApplicationVersion(True) & _
             "&pcid=" & pcid & _
             "&ul=" & net3getLanguage() & _
-            "&r=" & Int(CInt(Math.Ceiling(Rnd() * 999999)) + 1) & _
+            "&r=" & (CInt(Math.Ceiling(Rnd() * 999999)) + 1) & _
             "&loc=" & location & _
             additionalParametersPairs
         ' The hash covers the query, then pcid, then fpSW, so the server must rebuild that exact
