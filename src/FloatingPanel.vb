@@ -34,9 +34,9 @@ Public Class FloatingPanel
         ' Count goes first; files follow under keys "1" to Count, e.g. three files give Count 3
         ' and keys 1, 2, 3.
         net3saveSet("PanelTransfer", "Count", FileList.Count)
-        For Each File As String In FileList
+        For Each droppedFile As String In FileList
             count = count + 1
-            net3saveSet("PanelTransfer", count.ToString, File)
+            net3saveSet("PanelTransfer", count.ToString, droppedFile)
         Next
         ' The new instance gets the file list through those settings, not the command line.
         System.Diagnostics.Process.Start(Application.ExecutablePath, "panelTransfer")
@@ -59,8 +59,8 @@ Public Class FloatingPanel
             If answer = MsgBoxResult.No Then
                 Exit Sub
             Else
-                Dim answer1 = MsgBox(net3getTranslation("PROGRAM", "47"), MsgBoxStyle.YesNo + vbExclamation, softwareTitle)
-                If answer1 = MsgBoxResult.Yes Then
+                Dim startupAnswer = MsgBox(net3getTranslation("PROGRAM", "47"), MsgBoxStyle.YesNo + vbExclamation, softwareTitle)
+                If startupAnswer = MsgBoxResult.Yes Then
                     ' The value is set to an empty string, not deleted; its name is title, major
                     ' version and " panel".
                     Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", softwareTitle & " " & My.Application.Info.Version.Major & " panel", "")
