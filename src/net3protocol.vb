@@ -22,7 +22,7 @@ Module net3protocol
     ''' Settings live under HKEY_CURRENT_USER\Software\softwareTitle major\section.
     ''' </summary>
     Private Function net3settingsKey(ByVal section As String) As String
-        net3settingsKey = "HKEY_CURRENT_USER\Software\" & softwareTitle & " " & My.Application.Info.Version.Major & "\" & section
+        net3settingsKey = "HKEY_CURRENT_USER\Software\" & softwareTitle & " " & net3getApplicationVersion(False) & "\" & section
     End Function
 
     Function net3getSet(ByVal section As String, ByVal key As String) As String
