@@ -8,8 +8,6 @@ Imports Microsoft.Win32
 Module net3protocol
 
     Public Enum ProgressBarColor
-        Green
-        Red
         Yellow
     End Enum
 
@@ -125,11 +123,9 @@ Module net3protocol
     End Sub
 
     Sub net3changeProgBarColor(ByVal bar As ProgressBar, ByVal barColor As ProgressBarColor)
-        Select Case barColor
-            Case ProgressBarColor.Green : bar.ForeColor = Color.Green
-            Case ProgressBarColor.Red : bar.ForeColor = Color.Red
-            Case ProgressBarColor.Yellow : bar.ForeColor = Color.Yellow
-        End Select
+        If barColor = ProgressBarColor.Yellow Then
+            bar.ForeColor = Color.Yellow
+        End If
     End Sub
 
     Function net3checkFile(ByVal filePath As String) As Boolean
